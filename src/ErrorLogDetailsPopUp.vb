@@ -59,8 +59,8 @@ Imports TALMEBEX.Infrastructure.Library
 
     'SC - On View Show just bind the Details Data
     Public Sub BindData() Implements IErrorLog.BindData
-        ' DataMember cSearchErrorLogsList set in the designer is kept, so this object must expose
-        ' that member for the bindings to resolve.
+        ' The entry has no cSearchErrorLogsList member, so the binding source clears the designer's
+        ' DataMember and lists the entry itself.
         bsErrorLogDetailPopUp.DataSource = _presenter.DetailErrorLogData
     End Sub
 
