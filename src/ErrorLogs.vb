@@ -206,7 +206,7 @@ Public Class ErrorLogs
                 _presenter.ShowErrorMessages(listError)
                 grdErrors.DataSource = Nothing
             Else
-                bsErrorLog.DataSource = _presenter.Data
+                bsErrorLog.DataSource = _presenter.Data.cSearchErrorLogsList
 
                 tableMC = New DataTable()
 
