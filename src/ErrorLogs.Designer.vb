@@ -357,7 +357,7 @@ Partial Class ErrorLogs
         Me.lblDetails.Name = "lblDetails"
         Me.lblDetails.ReadOnly = True
         Me.lblDetails.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.lblDetails.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.lblDetails.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.NotSortable
         Me.lblDetails.Text = "Details"
         Me.lblDetails.UseColumnTextForLinkValue = True
         Me.lblDetails.Width = 70

@@ -72,8 +72,18 @@ Namespace Infrastructure.Control
             MyBase.OnValueChanged(eventargs)
         End Sub
 
+        ''' <summary>The Up or Down key brings a date back to a blank picker.</summary>
+        Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+            If e.KeyCode = Keys.Up OrElse e.KeyCode = Keys.Down Then
+                _isNull = False
+                ShowValue()
+            End If
+            MyBase.OnKeyDown(e)
+        End Sub
+
         Private Sub ShowValue()
             MyBase.CustomFormat = If(_isNull, " ", _customFormat)
+            Invalidate()
         End Sub
     End Class
 
@@ -100,6 +110,13 @@ Namespace Infrastructure.Control
             AllowUserToOrderColumns = False
             BorderStyle = BorderStyle.FixedSingle
             RowHeadersVisible = True
+        End Sub
+
+        ''' <summary>A link column that uses its text for the links shows that text in every row (Mono leaves it blank).</summary>
+        Protected Overrides Sub OnCellFormatting(ByVal e As DataGridViewCellFormattingEventArgs)
+            Dim link = TryCast(Columns(e.ColumnIndex), DataGridViewLinkColumn)
+            If link IsNot Nothing AndAlso link.UseColumnTextForLinkValue Then e.Value = link.Text
+            MyBase.OnCellFormatting(e)
         End Sub
     End Class
 
@@ -164,9 +181,12 @@ Namespace Infrastructure.Control
         End Sub
 
         Private Sub KeepDigits(ByVal sender As Object, ByVal e As EventArgs)
-            Dim box = CType(sender, System.Windows.Forms.Control)
+            Dim box = CType(sender, TextBoxBase)
             Dim digits = New String(box.Text.Where(AddressOf Char.IsDigit).ToArray())
-            If digits <> box.Text Then box.Text = digits
+            If digits <> box.Text Then
+                box.Text = digits
+                box.SelectionStart = digits.Length
+            End If
         End Sub
     End Class
 End Namespace

@@ -76,6 +76,8 @@ Namespace Microsoft.Practices.CompositeUI
                                               End SyncLock
                                           End Sub
             If info IsNot Nothing AndAlso info.Modal Then
+                ' Mono disables every other open form while a dialog shows, the view (a form) too.
+                AddHandler window.Shown, Sub() view.Enabled = True
                 window.ShowDialog(_owner)
                 window.Dispose()
             Else
