@@ -38,7 +38,7 @@ Namespace Microsoft.Practices.ObjectBuilder
         End Function
 
         Private Function Resolve(ByVal dependencyType As Type, ByVal workItem As WorkItem) As Object
-            If dependencyType.IsAssignableFrom(GetType(WorkItem)) OrElse GetType(WorkItem).IsAssignableFrom(dependencyType) Then Return workItem
+            If dependencyType Is GetType(WorkItem) Then Return workItem
             Return workItem.Services.Get(dependencyType, True)
         End Function
     End Module

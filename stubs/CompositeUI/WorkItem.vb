@@ -19,7 +19,6 @@ Namespace Microsoft.Practices.CompositeUI
     ''' are looked up through the parent work items; all work items of one tree share one event broker.
     ''' </summary>
     Public Class WorkItem
-        Private _parent As WorkItem
         Private ReadOnly _broker As New Broker
         Private ReadOnly _state As New Dictionary(Of String, Object)
 
@@ -54,26 +53,15 @@ Namespace Microsoft.Practices.CompositeUI
         End Property
 
         Friend Property Parent As WorkItem
-            Get
-                Return _parent
-            End Get
-            Set(ByVal value As WorkItem)
-                _parent = value
-            End Set
-        End Property
 
         Friend ReadOnly Property Broker As Broker
             Get
-                Return If(_parent Is Nothing, _broker, _parent.Broker)
+                Return If(Parent Is Nothing, _broker, Parent.Broker)
             End Get
         End Property
 
         ''' <summary>Runs once the work item has its parent.</summary>
-        Protected Overridable Sub OnAdded()
-        End Sub
-
-        Friend Sub Added()
-            OnAdded()
+        Protected Friend Overridable Sub OnAdded()
         End Sub
     End Class
 
@@ -83,7 +71,7 @@ Namespace Microsoft.Practices.CompositeUI
 
         Public ReadOnly Property Controller As TController
 
-        Protected Overrides Sub OnAdded()
+        Protected Friend Overrides Sub OnAdded()
             _Controller = Items.AddNew(Of TController)()
         End Sub
     End Class
@@ -122,10 +110,9 @@ Namespace Microsoft.Practices.CompositeUI
         End Function
     End Class
 
-    ''' <summary>Objects built in a work item; removing one takes it off the event broker.</summary>
+    ''' <summary>Builds objects in a work item; removing one takes it off the event broker.</summary>
     Public Class ItemCollection
         Private ReadOnly _owner As WorkItem
-        Private ReadOnly _items As New List(Of Object)
 
         Friend Sub New(ByVal owner As WorkItem)
             _owner = owner
@@ -136,17 +123,10 @@ Namespace Microsoft.Practices.CompositeUI
         End Function
 
         Friend Function AddNew(ByVal itemType As Type) As Object
-            Dim item As Object = Builder.Build(itemType, _owner)
-            SyncLock _items
-                _items.Add(item)
-            End SyncLock
-            Return item
+            Return Builder.Build(itemType, _owner)
         End Function
 
         Public Sub Remove(ByVal item As Object)
-            SyncLock _items
-                _items.Remove(item)
-            End SyncLock
             _owner.Broker.Unregister(item)
         End Sub
     End Class
@@ -160,7 +140,7 @@ Namespace Microsoft.Practices.CompositeUI
 
         Public Function AddNew(Of TWorkItem As {WorkItem, New})() As TWorkItem
             Dim child As New TWorkItem With {.Parent = _owner}
-            child.Added()
+            child.OnAdded()
             Return child
         End Function
     End Class
