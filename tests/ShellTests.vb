@@ -254,6 +254,8 @@ Public Class ShellTests
         Using driver As New ShellDriver, errors As New IO.StringWriter
             Dim view = driver.OpenEventLogs()
             driver.Search()
+            Dim disposedOn = 0
+            AddHandler view.Disposed, Sub() disposedOn = Environment.CurrentManagedThreadId
             Dim console = System.Console.Error
             System.Console.SetError(errors)
             Try
@@ -263,7 +265,7 @@ Public Class ShellTests
                 System.Console.SetError(console)
             End Try
 
-            Assert.True(view.IsDisposed)
+            Assert.Equal(Environment.CurrentManagedThreadId, disposedOn)
             Assert.Empty(driver.Shell.MainWorkspace.Controls)
             Assert.Equal("", driver.Shell.SystemMessage.Text)
             Assert.Equal("", errors.ToString())

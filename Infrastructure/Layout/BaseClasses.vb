@@ -2,6 +2,7 @@ Namespace Infrastructure.Layout
     ''' <summary>A screen hosted in the shell: its header text shown across the top.</summary>
     Public Class BaseClass_Form
         Inherits Form
+        Implements IDisposable
 
         Private ReadOnly lblHeader As New Label With {.Dock = DockStyle.Top, .Height = 26, .TextAlign = ContentAlignment.MiddleLeft,
                                                       .BackColor = Color.MidnightBlue, .ForeColor = Color.WhiteSmoke,
@@ -26,6 +27,18 @@ Namespace Infrastructure.Layout
                 Text = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' Close handlers run on a pool thread and dispose the view there, while the UI thread may still
+        ''' paint it; so the form, its components included, is disposed on its own UI thread.
+        ''' </summary>
+        Private Sub DisposeOnUIThread() Implements IDisposable.Dispose
+            If InvokeRequired Then
+                Invoke(New Action(AddressOf DisposeOnUIThread))
+            Else
+                Dispose()
+            End If
+        End Sub
     End Class
 
     ''' <summary>A window's content with the modified user and date at its foot.</summary>
