@@ -127,8 +127,8 @@ Public Class ErrorLogPresenter
         End If
 
         'convert incoming date to unspecified type 
-        StartDt = System.DateTime.SpecifyKind(StartDt, DateTimeKind.Unspecified)
-        EndDt = System.DateTime.SpecifyKind(EndDt, DateTimeKind.Unspecified)
+        If StartDt.HasValue Then StartDt = System.DateTime.SpecifyKind(StartDt, DateTimeKind.Unspecified)
+        If EndDt.HasValue Then EndDt = System.DateTime.SpecifyKind(EndDt, DateTimeKind.Unspecified)
 
         'search for error logs
         'unspecified type of start and end date time needs to be passed in

@@ -139,6 +139,9 @@ Public Class ShellTests
             Assert.Equal(New Object() {1001, 1001, 1005}, driver.Column("FFIDGrouping"))
             Assert.Equal(New Object() {"Maple Clinic", "Maple Clinic", "Oak Clinic"}, driver.Column("Name"))
             Assert.Equal({"Getting Event Log...", "Ready"}, statuses)
+
+            Assert.True(driver.Presenter.SearchErrorLog(Guid.Empty, "bjones", Nothing, Nothing, Nothing, Nothing, Nothing))
+            Assert.Equal({1002, 1004, 1006}, driver.Presenter.Data.cSearchErrorLogsList.Select(Function(entry) entry.FFIDGrouping))
         End Using
     End Sub
 
