@@ -282,13 +282,13 @@ Public Class ErrorLogPresenter
 
     End Sub
 
-    <EventSubscription("Close", Thread:=ThreadOption.Background)> _
+    <EventSubscription("Close", Thread:=ThreadOption.UserInterface)> _
     Public Sub OnClose(ByVal sender As Object, ByVal e As EventArgs(Of Boolean))
         OnCloseView()
     End Sub
 
 
-    <EventSubscription("CloseYourView", Thread:=ThreadOption.Background)> _
+    <EventSubscription("CloseYourView", Thread:=ThreadOption.UserInterface)> _
     Public Sub OnCloseMyView(ByVal sender As Object, ByVal e As EventArgs(Of Boolean))
         CloseMyView(e)
     End Sub

@@ -22,6 +22,12 @@ Friend NotInheritable Class ShellDriver
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Raises the shell's event behind a close item, as the shell may while a dialog disables its menu.</summary>
+    Public Sub RaiseCloseEvent(ByVal menuItem As String)
+        Dim field = GetType(ShellForm).GetField(If(menuItem = "Close", "CloseYourView", "CloseAll") & "Event", BindingFlags.NonPublic Or BindingFlags.Instance)
+        CType(field.GetValue(Shell), [Delegate]).DynamicInvoke(Shell, New TALMEBEX.Infrastructure.Interface.EventArgs(Of Boolean)(True))
+    End Sub
+
     Public Function OpenEventLogs() As ErrorLogs
         ClickMenu("Event Logs")
         View = CType(Shell.MainWorkspace.Controls(0), ErrorLogs)
@@ -66,9 +72,9 @@ Friend NotInheritable Class ShellDriver
 
     ''' <summary>
     ''' Clicks the row's Details link; returns the texts of the window that opened (by control name,
-    ''' its title under "Title"), which is closed through its Close button.
+    ''' its title under "Title"), which is closed through its Close button, or handed to whileOpen instead.
     ''' </summary>
-    Public Function OpenDetails(ByVal row As Integer) As Dictionary(Of String, String)
+    Public Function OpenDetails(ByVal row As Integer, Optional ByVal whileOpen As Action(Of Control) = Nothing) As Dictionary(Of String, String)
         Dim texts As New Dictionary(Of String, String)
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
@@ -76,7 +82,11 @@ Friend NotInheritable Class ShellDriver
                                    Dim window = Application.OpenForms.Cast(Of Form)().Single(Function(f) f.Controls.OfType(Of ErrorLogDetailsPopUp)().Any())
                                    texts("Title") = window.Text
                                    Collect(window, texts)
-                                   CType(window.Controls.Find("btnClose", True).Single(), Button).PerformClick()
+                                   If whileOpen Is Nothing Then
+                                       CType(window.Controls.Find("btnClose", True).Single(), Button).PerformClick()
+                                   Else
+                                       whileOpen(window.Controls.OfType(Of ErrorLogDetailsPopUp)().Single())
+                                   End If
                                    window.DialogResult = DialogResult.Cancel ' ends the dialog should the button not, so a test fails instead of hanging
                                End Sub
         timer.Start()
@@ -251,24 +261,35 @@ Public Class ShellTests
     End Sub
 
     <Theory>
-    <InlineData("Close")>
-    <InlineData("Close All")>
-    Public Sub ShellCloseTopicsCloseTheScreenOffTheUiThreadWithoutError(ByVal menuItem As String)
+    <InlineData("Close", False)>
+    <InlineData("Close All", False)>
+    <InlineData("Close", True)>
+    <InlineData("Close All", True)>
+    Public Sub ShellCloseTopicsCloseTheScreenOnTheUiThreadWithoutError(ByVal menuItem As String, ByVal detailsOpen As Boolean)
         Using driver As New ShellDriver, errors As New IO.StringWriter
             Dim view = driver.OpenEventLogs()
             driver.Search()
-            Dim disposedOn = 0
-            AddHandler view.Disposed, Sub() disposedOn = Environment.CurrentManagedThreadId
+            Dim disposedOn As New Concurrent.ConcurrentQueue(Of Integer)
+            Dim recordDisposal As Action(Of Control) = Sub(control) AddHandler control.Disposed, Sub() disposedOn.Enqueue(Environment.CurrentManagedThreadId)
+            recordDisposal(view)
             Dim console = System.Console.Error
             System.Console.SetError(errors)
             Try
-                driver.ClickMenu(menuItem)
-                ShellDriver.WaitUntil(Function() view.IsDisposed AndAlso driver.Shell.SystemMessage.Text = "")
+                If detailsOpen Then
+                    driver.OpenDetails(0, Sub(popup)
+                                              recordDisposal(popup)
+                                              driver.RaiseCloseEvent(menuItem)
+                                          End Sub)
+                Else
+                    driver.ClickMenu(menuItem)
+                End If
+                ShellDriver.WaitUntil(Function() disposedOn.Count = If(detailsOpen, 2, 1) AndAlso driver.Shell.SystemMessage.Text = "")
             Finally
                 System.Console.SetError(console)
             End Try
 
-            Assert.Equal(Environment.CurrentManagedThreadId, disposedOn)
+            Assert.Equal(Enumerable.Repeat(Environment.CurrentManagedThreadId, If(detailsOpen, 2, 1)), disposedOn)
+            Assert.Null(driver.Presenter.WorkItem.State("DetailErrorLogData"))
             Assert.Empty(driver.Shell.MainWorkspace.Controls)
             Assert.Equal("", driver.Shell.SystemMessage.Text)
             Assert.Equal("", errors.ToString())

@@ -29,8 +29,8 @@ Namespace Infrastructure.Layout
         End Property
 
         ''' <summary>
-        ''' Close handlers run on a pool thread and dispose the view there, while the UI thread may still
-        ''' paint it; so the form, its components included, is disposed on its own UI thread.
+        ''' A view closed by a handler on a pool thread (ThreadOption.Background) would be disposed there while
+        ''' the UI thread may still paint it; so the form, its components included, is disposed on its own UI thread.
         ''' </summary>
         Private Sub DisposeOnUIThread() Implements IDisposable.Dispose
             If InvokeRequired Then
