@@ -338,7 +338,7 @@ Partial Class ErrorLogDetailsPopUp
         'lblErrorOccurredOnData
         '
         Me.lblErrorOccurredOnData.AutoSize = True
-        Me.lblErrorOccurredOnData.DataBindings.Add(New TALMEBEX.Infrastructure.Control.WicBinding("Text", Me.bsErrorLogDetailPopUp, "ErrorDt", True, System.Windows.Forms.DataSourceUpdateMode.Never, "Null", "MM/dd/yyyy hh:mm:ss"))
+        Me.lblErrorOccurredOnData.DataBindings.Add(New TALMEBEX.Infrastructure.Control.WicBinding("Text", Me.bsErrorLogDetailPopUp, "ErrorDt", True, System.Windows.Forms.DataSourceUpdateMode.Never, "Null", "MM/dd/yyyy hh:mm:ss tt"))
         Me.lblErrorOccurredOnData.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblErrorOccurredOnData.ForeColor = System.Drawing.SystemColors.ControlText
         Me.lblErrorOccurredOnData.Location = New System.Drawing.Point(443, 47)

@@ -181,7 +181,7 @@ Public Class ShellTests
             Assert.Equal({"1005", "Hill Clinic", "WICReports", "WKS-04", "cwong", "Error", "Benefits", "Card reader did not answer.", "at Issuer.ReadCard()"},
                          {"lblGroupIDData", "lblClinicNameData", "lblDBSourceData", "lblComputerNameData", "lblUserIDDAta",
                           "lblLogTypeData", "lblSystemInnerData", "rtbLogDescriptionData", "rtbStackTraceData"}.Select(Function(name) texts(name)))
-            Assert.StartsWith("12/03/2026 ", texts("lblErrorOccurredOnData"))
+            Assert.Equal("12/03/2026 01:45:00 PM", texts("lblErrorOccurredOnData"))
         End Using
     End Sub
 

@@ -130,6 +130,8 @@ Namespace Infrastructure.Control
         Public Sub New(ByVal propertyName As String, ByVal dataSource As Object, ByVal dataMember As String, ByVal formattingEnabled As Boolean,
                        ByVal dataSourceUpdateMode As DataSourceUpdateMode, ByVal nullValue As Object, ByVal formatString As String)
             MyBase.New(propertyName, dataSource, dataMember, formattingEnabled, dataSourceUpdateMode, nullValue, formatString)
+            ' Mono's Binding drops formattingEnabled in this constructor, which would leave formatString unused.
+            Me.FormattingEnabled = formattingEnabled
         End Sub
     End Class
 
