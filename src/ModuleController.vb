@@ -68,6 +68,7 @@ Public Class ModuleController
             WorkItem.SmartParts.Remove(smartpart)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
