@@ -94,11 +94,11 @@ Public Class ErrorLogPresenter
             returnValue.Add(blankItem)
 
             'Append Clinic and LACText
-            For Each cdc In _LAClinicCounty.cLocalAgencyList
-                For Each CareProv In cdc.cClinicListList
+            For Each agency In _LAClinicCounty.cLocalAgencyList
+                For Each CareProv In agency.cClinicListList
                     returnValue.Add(CareProv)
                 Next
-            Next cdc
+            Next agency
 
 
             Return returnValue

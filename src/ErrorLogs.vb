@@ -113,7 +113,7 @@ Public Class ErrorLogs
         Dim valueMC As Boolean
         Dim tableMC As System.Data.DataTable
         Dim multiValueMC As New System.Text.StringBuilder
-        Dim httpError As ErrorMessageController.Interface.BusinessEntities.cErrorMessage
+        Dim errorMessage As ErrorMessageController.Interface.BusinessEntities.cErrorMessage
         Dim listError As TALMEBEX.Infrastructure.Interface.BusinessEntities.ClientList(Of ErrorMessageController.Interface.BusinessEntities.cErrorMessage)
         Dim errSvc As IErrorMessageService = _presenter.WorkItem.Services.Get(Of ErrorMessageController.Interface.Services.IErrorMessageService)(True)
         listError = New TALMEBEX.Infrastructure.Interface.BusinessEntities.ClientList(Of ErrorMessageController.Interface.BusinessEntities.cErrorMessage)
@@ -178,19 +178,19 @@ Public Class ErrorLogs
         AndAlso startDateMC = Nothing _
         AndAlso endDateMC = Nothing _
         Then
-            httpError = errSvc.GetErrorMessage(9030)
-            listError.Add(httpError)
-            multiValueMC.AppendLine(httpError.PublicErrorDc)
+            errorMessage = errSvc.GetErrorMessage(9030)
+            listError.Add(errorMessage)
+            multiValueMC.AppendLine(errorMessage.PublicErrorDc)
 
             _presenter.ShowErrorMessages(listError)
             grdErrors.DataSource = Nothing
 
         ElseIf startDateMC <> MinValue AndAlso endDateMC <> MinValue AndAlso startDateMC.Date > endDateMC.Date _
         Then
-            httpError = errSvc.GetErrorMessage(9007)
-            httpError.PublicErrorDc = String.Format(httpError.PublicErrorDc, "End Date", "Start Date")
-            listError.Add(httpError)
-            multiValueMC.AppendLine(httpError.PublicErrorDc)
+            errorMessage = errSvc.GetErrorMessage(9007)
+            errorMessage.PublicErrorDc = String.Format(errorMessage.PublicErrorDc, "End Date", "Start Date")
+            listError.Add(errorMessage)
+            multiValueMC.AppendLine(errorMessage.PublicErrorDc)
 
             _presenter.ShowErrorMessages(listError)
             grdErrors.DataSource = Nothing
@@ -199,9 +199,9 @@ Public Class ErrorLogs
             ' A zero result shows the message and leaves the grid unbound.
             If intValue = 0 Then
                 grdErrors.DataSource = bsErrorLog
-                httpError = errSvc.GetErrorMessage(9032)
-                listError.Add(httpError)
-                multiValueMC.AppendLine(httpError.PublicErrorDc)
+                errorMessage = errSvc.GetErrorMessage(9032)
+                listError.Add(errorMessage)
+                multiValueMC.AppendLine(errorMessage.PublicErrorDc)
 
                 _presenter.ShowErrorMessages(listError)
                 grdErrors.DataSource = Nothing
@@ -212,12 +212,12 @@ Public Class ErrorLogs
 
                 If bsErrorLog.Count > 0 Then
                     ' we must put a column for every single object property
-                    Dim prrt As PropertyInfo() = bsErrorLog.Item(0).GetType().GetProperties()
+                    Dim properties As PropertyInfo() = bsErrorLog.Item(0).GetType().GetProperties()
                     Dim names As New List(Of String)
 
                     'this for each statement will control how many columns we will have
                     'and the type of each column
-                    For Each item As PropertyInfo In prrt
+                    For Each item As PropertyInfo In properties
                         ' Column names equal the property names, so the grid columns bind by
                         ' DataPropertyName and getValues can read the values back.
                         Dim str As String = item.PropertyType.Name.ToString

@@ -21,8 +21,8 @@ Public Class ModuleInitializer
     ''' </summary>
     Public Overrides Sub Load()
         MyBase.Load()
-        Dim klass As ControlledWorkItem(Of ModuleController) = m_rootWorkItem.WorkItems.AddNew(Of ControlledWorkItem(Of ModuleController))()
-        klass.Controller.Run()
+        Dim controlledWorkItem As ControlledWorkItem(Of ModuleController) = m_rootWorkItem.WorkItems.AddNew(Of ControlledWorkItem(Of ModuleController))()
+        controlledWorkItem.Controller.Run()
     End Sub
 
 End Class
