@@ -163,15 +163,12 @@ Public Class ErrorLogPresenter
     End Sub
 
     Public Sub GetDetailErrorLog(ByVal selectedID As System.Guid)
-        Dim _detailErrorLogBOList As New cErrorLogSearchResultsDatasetEntity
-
         ' The first entry with a matching ID becomes the detail, and with no match the previous
         ' detail is kept. A prior non-empty search must have set _errorLogEntity.
         For Each detailErrorLogBO In _errorLogEntity.cSearchErrorLogsList
 
             If selectedID = detailErrorLogBO.ID Then
-                Dim pos As Integer = _errorLogEntity.cSearchErrorLogsList.IndexOf(detailErrorLogBO)
-                Me._detailErrorLogEntity = _errorLogEntity.cSearchErrorLogsList.Item(pos)
+                Me._detailErrorLogEntity = detailErrorLogBO
 
                 Exit Sub
             End If

@@ -110,7 +110,6 @@ Public Class ErrorLogs
         Dim UIDMC As String
         Dim startDateMC As Date = dtmStartDate.Value
         Dim endDateMC As Date = dtmEndDate.Value
-        Dim valueMC As Boolean
         Dim tableMC As System.Data.DataTable
         Dim multiValueMC As New System.Text.StringBuilder
         Dim errorMessage As ErrorMessageController.Interface.BusinessEntities.cErrorMessage
@@ -121,7 +120,7 @@ Public Class ErrorLogs
 
         Dim intValue As Integer
 
-        valueMC = _presenter.Validate(startDateMC, endDateMC)
+        _presenter.Validate(startDateMC, endDateMC)
         Dim LACID As Object = cboLAClinic.SelectedValue
 
         ' Converting Nothing to a Guid gives Guid.Empty in VB, so an empty selection counts as "no
@@ -220,7 +219,7 @@ Public Class ErrorLogs
                     For Each item As PropertyInfo In properties
                         ' Column names equal the property names, so the grid columns bind by
                         ' DataPropertyName and getValues can read the values back.
-                        Dim str As String = item.PropertyType.Name.ToString
+                        Dim str As String = item.PropertyType.Name
 
                         ' Any other Nullable property becomes a String column. Nullable Int32 and
                         ' DateTime keep their own type, so Nullable(Of Int32) becomes
@@ -287,8 +286,7 @@ Public Class ErrorLogs
             ' The names come from GetProperties on the same entity type, so each lookup matches a
             ' property.
             Dim prt As PropertyInfo = instance.GetType().GetProperty(columns.Item(i))
-            Dim val As Object = prt.GetValue(instance, Nothing)
-            result(i) = val
+            result(i) = prt.GetValue(instance, Nothing)
         Next
 
         'lastly we return an object () with each column is each element
